@@ -62,5 +62,15 @@ Public Class BlockSprite
     Public Sub SetRect(ByVal Rect As Rectangle)
         _SrcRect = Rect
     End Sub
+    Public Sub SetRect(ByVal X As Integer, ByVal Y As Integer, ByVal W As Integer, ByVal H As Integer)
+        _SrcRect = New Rectangle(X, Y, W, H)
+    End Sub
+    ''' <summary>
+    ''' The texture is made from Bmp scaled to Width x Height, and the whole of it is the source.
+    ''' </summary>
+    Public Sub New(ByVal Device As Microsoft.DirectX.Direct3D.Device, ByVal Bmp As Bitmap, ByVal Width As Integer, ByVal Height As Integer)
+        _Texture = New Microsoft.DirectX.Direct3D.Texture(Device, New Bitmap(Bmp, Width, Height), Microsoft.DirectX.Direct3D.Usage.None, Microsoft.DirectX.Direct3D.Pool.Managed)
+        _SrcRect = New Rectangle(0, 0, Width, Height)
+    End Sub
 
 End Class

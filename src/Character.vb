@@ -898,10 +898,13 @@ Public Class Character
     End Property
 
     ''' <summary>
-    ''' Point holds whole pixels. The coordinates are copied into DLeft and DTop, and later changes
-    ''' to those do not update _DLocation.
+    ''' Point holds whole pixels. The coordinates are copied into DLeft and DTop, and reading gives
+    ''' the current DLeft and DTop.
     ''' </summary>
-    Public WriteOnly Property DLocation() As Point
+    Public Property DLocation() As Point
+        Get
+            Return New Point(_DLeft, _DTop)
+        End Get
         Set(ByVal Value As Point)
             _DLocation = Value
             _DLeft = _DLocation.X
@@ -909,9 +912,12 @@ Public Class Character
         End Set
     End Property
     ''' <summary>
-    ''' Later changes to Left or Top do not update _Location.
+    ''' Reading gives the current Left and Top.
     ''' </summary>
-    Public WriteOnly Property Location() As Point
+    Public Property Location() As Point
+        Get
+            Return New Point(_Left, _Top)
+        End Get
         Set(ByVal Value As Point)
             _Location = Value
             _Left = _Location.X

@@ -168,18 +168,18 @@ Partial Public Class VRinD3D
             If Jumping = 0 And OnBlock <> -1 Then
                 ' Looping blocks are not snapped to. Sloped blocks give the surface height at the
                 ' rabbit's offset along them.
-                If Blocks(CurrentLevel, OnBlock).Looping = 0 Then
-                    If Blocks(CurrentLevel, OnBlock).HasSlope = False Then
-                        RabbitBETA.Bottom = Blocks(CurrentLevel, OnBlock).Top
+                If Blocks(CurrentLevel)(OnBlock).Looping = 0 Then
+                    If Blocks(CurrentLevel)(OnBlock).HasSlope = False Then
+                        RabbitBETA.Bottom = Blocks(CurrentLevel)(OnBlock).Top
                     Else
                         If OnBlock > -1 Then
                             DiffValue = GetDiffValue(OnBlock)
                         End If
-                        RabbitBETA.Bottom = Blocks(CurrentLevel, OnBlock).GetValue(DiffValue)
+                        RabbitBETA.Bottom = Blocks(CurrentLevel)(OnBlock).SlopeTop(DiffValue)
                     End If
                     RabbitBETA.DLocation = RabbitBETA.Location - RabbitBETA.Offset
                     ' The rabbit rides along with a moving block.
-                    BlockVelocityX = Blocks(CurrentLevel, OnBlock).VelocityX
+                    BlockVelocityX = Blocks(CurrentLevel)(OnBlock).VelocityX
                 End If
             End If
 
@@ -324,24 +324,24 @@ Partial Public Class VRinD3D
 
             Dim NewExpression As Decimal = (Gravity(CurrentLevel) * 0.6)
             If OnBlock <> -1 Then
-                If Blocks(CurrentLevel, OnBlock).HasSlope = True Then
-                    If Blocks(CurrentLevel, OnBlock).Slope > 0 _
+                If Blocks(CurrentLevel)(OnBlock).HasSlope = True Then
+                    If Blocks(CurrentLevel)(OnBlock).Slope > 0 _
                   And HorizontalForce < 0 Then
                         VerticalForce -= NewExpression * (AirTime + 2)
                     End If
-                    If Blocks(CurrentLevel, OnBlock).Slope > 0 _
+                    If Blocks(CurrentLevel)(OnBlock).Slope > 0 _
                   And HorizontalForce > 0 Then
                         VerticalForce -= NewExpression * AirTime
 
                     End If
-                    If Blocks(CurrentLevel, OnBlock).Slope < 0 _
+                    If Blocks(CurrentLevel)(OnBlock).Slope < 0 _
                   And HorizontalForce > 0 Then
                         ' Negative slopes pull about 1.43 times as hard (divided by 0.7). Moving
                         ' with the sign that adds 2 to AirTime gets a stronger pull than the other
                         ' direction.
                         VerticalForce -= (NewExpression / 0.7) * (AirTime + 2)
                     End If
-                    If Blocks(CurrentLevel, OnBlock).Slope < 0 _
+                    If Blocks(CurrentLevel)(OnBlock).Slope < 0 _
                   And HorizontalForce < 0 Then
                         VerticalForce -= (NewExpression / 0.7) * AirTime
                     End If
@@ -390,7 +390,7 @@ Partial Public Class VRinD3D
                         If LvlTemp(CurrentLevel) < 0 Then
                             ' In kids mode, items rotate until the suit is worn, with at most 50
                             ' tries here. Each rotation costs 0.07 oxygen.
-                            If RabbitBETA.PicNum(11) = True And My.Settings.KidsMode = 1 Then
+                            If RabbitBETA.HasItem(11) = True And My.Settings.KidsMode = 1 Then
                                 Dim TempInt As Short = 0
                                 While RabbitBETA.CheckItem <> "Insulation Suit" And TempInt < 50
                                     TempInt += 1
@@ -410,7 +410,7 @@ Partial Public Class VRinD3D
                         If RabbitBETA.CheckItem = "Insulation Suit" Then
                             DepleteOxygen(0.07)
                         Else
-                            If RabbitBETA.PicNum(11) = True And My.Settings.KidsMode = 1 Then
+                            If RabbitBETA.HasItem(11) = True And My.Settings.KidsMode = 1 Then
                                 While RabbitBETA.CheckItem <> "Insulation Suit"
                                     RabbitBETA.RotateItemDown()
                                     DepleteOxygen(0.05)

@@ -85,7 +85,7 @@ Partial Public Class VRinD3D
             ' Always writes 16 lines, one per card slot. An owned card becomes a random value from
             ' 1 to 412, and a missing one becomes 0. Only zero versus nonzero carries meaning.
             For a = 0 To 15
-                If RabbitBETA.HasCard(a) Then
+                If RabbitBETA.HasItem(a) Then
                     myFile.WriteLine(Int(Rnd() * 412) + 1)
                 Else
                     myFile.WriteLine(cnt2)

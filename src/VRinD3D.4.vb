@@ -131,10 +131,10 @@ Partial Public Class VRinD3D
                         End Select
 
                         ' D0 to D9 pick an item by rotating down until the named item is current.
-                        ' Each key acts only when its Barrier flag is set.
+                        ' Each key acts only when its HasItem flag is set.
                         If e.KeyCode = Keys.D0 Then
 
-                            If RabbitBETA.Barrier(15) = True Then
+                            If RabbitBETA.HasItem(15) = True Then
 
                                 Do While Not (RabbitBETA.CheckItem = "(None)" Or RabbitBETA.CheckItem = "Nothing")
                                     RabbitBETA.RotateItemDown()
@@ -151,7 +151,7 @@ Partial Public Class VRinD3D
 
                         If e.KeyCode = Keys.D1 Then
 
-                            If RabbitBETA.Barrier(0) = True Then
+                            If RabbitBETA.HasItem(0) = True Then
 
                                 Do While Not RabbitBETA.CheckItem = "Stomping Shoes"
                                     RabbitBETA.RotateItemDown()
@@ -168,7 +168,7 @@ Partial Public Class VRinD3D
 
                         If e.KeyCode = Keys.D2 Then
 
-                            If RabbitBETA.Barrier(4) = True Then
+                            If RabbitBETA.HasItem(4) = True Then
 
                                 Do While Not RabbitBETA.CheckItem = "Flower Umbrella"
                                     RabbitBETA.RotateItemDown()
@@ -185,7 +185,7 @@ Partial Public Class VRinD3D
 
                         If e.KeyCode = Keys.D3 Then
 
-                            If RabbitBETA.Barrier(5) = True Then
+                            If RabbitBETA.HasItem(5) = True Then
 
                                 Do While Not RabbitBETA.CheckItem = "Scuba Gear"
                                     RabbitBETA.RotateItemDown()
@@ -202,7 +202,7 @@ Partial Public Class VRinD3D
 
                         If e.KeyCode = Keys.D4 Then
 
-                            If RabbitBETA.Barrier(7) = True Then
+                            If RabbitBETA.HasItem(7) = True Then
 
                                 Do While Not RabbitBETA.CheckItem = "Magnetic Helmet"
                                     RabbitBETA.RotateItemDown()
@@ -219,7 +219,7 @@ Partial Public Class VRinD3D
 
                         If e.KeyCode = Keys.D5 Then
 
-                            If RabbitBETA.Barrier(9) = True Then
+                            If RabbitBETA.HasItem(9) = True Then
 
                                 Do While Not RabbitBETA.CheckItem = "Super Jump"
                                     RabbitBETA.RotateItemDown()
@@ -236,7 +236,7 @@ Partial Public Class VRinD3D
 
                         If e.KeyCode = Keys.D6 Then
 
-                            If RabbitBETA.Barrier(10) = True Then
+                            If RabbitBETA.HasItem(10) = True Then
 
                                 Do While Not RabbitBETA.CheckItem = "Digging Claws"
                                     RabbitBETA.RotateItemDown()
@@ -253,7 +253,7 @@ Partial Public Class VRinD3D
 
                         If e.KeyCode = Keys.D7 Then
 
-                            If RabbitBETA.Barrier(11) = True Then
+                            If RabbitBETA.HasItem(11) = True Then
 
                                 Do While Not RabbitBETA.CheckItem = "Insulation Suit"
                                     RabbitBETA.RotateItemDown()
@@ -270,7 +270,7 @@ Partial Public Class VRinD3D
 
                         If e.KeyCode = Keys.D8 Then
 
-                            If RabbitBETA.Barrier(12) = True Then
+                            If RabbitBETA.HasItem(12) = True Then
 
                                 Do While Not RabbitBETA.CheckItem = "Super Shield"
                                     RabbitBETA.RotateItemDown()
@@ -287,7 +287,7 @@ Partial Public Class VRinD3D
 
                         If e.KeyCode = Keys.D9 Then
 
-                            If RabbitBETA.Barrier(13) = True Then
+                            If RabbitBETA.HasItem(13) = True Then
 
                                 Do While Not RabbitBETA.CheckItem = "Super Lens"
                                     RabbitBETA.RotateItemDown()
@@ -741,10 +741,10 @@ Partial Public Class VRinD3D
 
             End If
 
-            ' The extra jump needs Barrier(3), at least Leniency of air time and an unused
+            ' The extra jump needs HasItem(3), at least Leniency of air time and an unused
             ' Jetpackused. It sets Jetpackused, so it happens only once until Jetpackused is
             ' cleared.
-            If NumJumps < 2 And Jumping = 1 And RabbitBETA.Barrier(3) = True _
+            If NumJumps < 2 And Jumping = 1 And RabbitBETA.HasItem(3) = True _
             And AirTime >= Leniency And Jetpackused = 0 And VerticalForce > -6 Then
 
                 NumJumps += 1
@@ -790,7 +790,7 @@ Partial Public Class VRinD3D
 
                 ' Swimming in fluid type 1 resets Jumping to 0 and NumJumps to 1. The check below
                 ' then always passes, so every press while in that fluid is another stroke.
-                If RabbitBETA.Top > FluidLine(CurrentLevel) And FluidType(CurrentLevel) = 1 And RabbitBETA.Barrier(14) = True Then
+                If RabbitBETA.Top > FluidLine(CurrentLevel) And FluidType(CurrentLevel) = 1 And RabbitBETA.HasItem(14) = True Then
 
                     Jumping = 0
                     NumJumps = 1
@@ -887,10 +887,10 @@ Partial Public Class VRinD3D
                     Jumpable = 0
 
                 ElseIf RabbitBETA.CheckItem = "Flower Umbrella" Then
-                    ' The umbrella counts a jump unless Barrier(3) is set and Jetpackused is
+                    ' The umbrella counts a jump unless HasItem(3) is set and Jetpackused is
                     ' already set. Once NumJumps passes 1 it sets Jetpackused, which also blocks
                     ' the extra jump and the leniency jump above.
-                    If RabbitBETA.Barrier(3) = False Or (RabbitBETA.Barrier(3) = True And Jetpackused = 0) Then
+                    If RabbitBETA.HasItem(3) = False Or (RabbitBETA.HasItem(3) = True And Jetpackused = 0) Then
                         NumJumps += 1
                     End If
                     If NumJumps > 1 Then

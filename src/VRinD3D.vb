@@ -328,7 +328,7 @@ Partial Public Class VRinD3D
     ' DirectInput functions.
     Private Function InitDirectInput() As Boolean
         ' Check for joystick
-        For Each di As DeviceInstance In Manager.GetDevices(DeviceClass.GameControl, EnumDevicesFlags.AttachedOnly)
+        For Each di As DeviceInstance In Microsoft.DirectX.DirectInput.Manager.GetDevices(DeviceClass.GameControl, EnumDevicesFlags.AttachedOnly)
             ' Create the device.
             jDevice = New Microsoft.DirectX.DirectInput.Device(di.InstanceGuid)
             ' Exit after finding first device.
