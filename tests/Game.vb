@@ -24,6 +24,32 @@ Friend Module Game
     End Sub
 
     ''' <summary>
+    ''' Starts the game as the program does: showing the form runs its Load, which plays the title
+    ''' demo in the game loop until a timer hides the form. The settings start from their defaults.
+    ''' </summary>
+    Function Start() As VRinD3D
+        Global.ViciousRabbitDemo.My.MySettings.Default.Reset()
+        Dim form As New VRinD3D()
+        Dim stopper As New Timer() With {.Interval = 100}
+        AddHandler stopper.Tick, Sub()
+                                     stopper.Stop()
+                                     form.Hide()
+                                 End Sub
+        stopper.Start()
+        form.Show()
+        form.Editor = 1
+        Return form
+    End Function
+
+    ''' <summary>
+    ''' Runs Init as the menus do. Editor 1 keeps a closing form from ending the test run.
+    ''' </summary>
+    Sub Init(ByVal form As VRinD3D, ByVal mode As Integer)
+        [Call](form, "Init", mode)
+        form.Editor = 1
+    End Sub
+
+    ''' <summary>
     ''' Presses a key on the form as Windows Forms would.
     ''' </summary>
     Sub Press(ByVal form As VRinD3D, ByVal key As Keys)
