@@ -106,6 +106,7 @@ Partial Public Class VRinD3D
             GetData()
             ProcessDemo()
             Draw()
+            UpdateImage()
             Exit Sub
         End If
 

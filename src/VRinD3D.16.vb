@@ -6,7 +6,7 @@ Partial Public Class VRinD3D
 #Region "Start"
     ''' <summary>
     ''' Makes the rabbit, the renderer on this form and the sounds, then starts the title demo and
-    ''' runs the game loop until the form is hidden.
+    ''' the game loop, which runs until the form is hidden.
     ''' </summary>
     Private Sub VRinD3D_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         RabbitBETA = New Character
@@ -47,7 +47,8 @@ Partial Public Class VRinD3D
             My.Settings.Music = 0
         End Try
         Init(0)
-        GameLoop()
+        ' The loop starts once the form is on screen, which is only after Load returns.
+        BeginInvoke(New MethodInvoker(AddressOf GameLoop))
     End Sub
 
     ''' <summary>
@@ -70,9 +71,6 @@ Partial Public Class VRinD3D
         CResY = My.Settings.CustomResY
     End Sub
 #End Region
-
-    Private Sub Draw()
-    End Sub
 
     Private Sub MenuSelect()
     End Sub

@@ -28,6 +28,7 @@ Partial Public Class VRinD3D
 
     Public Sub UpdateImage()
         Try
+            _D3DEngine.EndRender()
         Catch ex As Exception
             Me.Dispose()
         End Try

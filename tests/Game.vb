@@ -24,8 +24,8 @@ Friend Module Game
     End Sub
 
     ''' <summary>
-    ''' Starts the game as the program does: showing the form runs its Load, which plays the title
-    ''' demo in the game loop until a timer hides the form. The settings start from their defaults.
+    ''' Starts the game as the program does: showing the form runs its Load, and the game loop then
+    ''' plays the title demo until a timer hides the form. The settings start from their defaults.
     ''' </summary>
     Function Start() As VRinD3D
         Global.ViciousRabbitDemo.My.MySettings.Default.Reset()
@@ -37,6 +37,7 @@ Friend Module Game
                                  End Sub
         stopper.Start()
         form.Show()
+        Application.DoEvents()
         form.Editor = 1
         Return form
     End Function
@@ -47,6 +48,29 @@ Friend Module Game
     Sub Init(ByVal form As VRinD3D, ByVal mode As Integer)
         [Call](form, "Init", mode)
         form.Editor = 1
+    End Sub
+
+    ''' <summary>
+    ''' The frame the game last drew, as its own screenshot code saves it.
+    ''' </summary>
+    Function Frame(ByVal form As VRinD3D) As Bitmap
+        Dim path As String = IO.Path.GetTempFileName()
+        Assert.True([Call](form, "Scrshot", path))
+        Return New Bitmap(path)
+    End Function
+
+    ''' <summary>
+    ''' Swaps the picture of a texture slot for one plain colour, so the tests can see where it lands.
+    ''' </summary>
+    Sub Paint(ByVal form As VRinD3D, ByVal slot As Integer, ByVal colour As Color)
+        Dim sprites() As BlockSprite = [Get](form, "Sprites")
+        Dim old As BlockSprite = sprites(slot)
+        Using plain As New Bitmap(old.SrcRect.Width, old.SrcRect.Height)
+            Using g As Graphics = Graphics.FromImage(plain)
+                g.Clear(colour)
+            End Using
+            sprites(slot) = New BlockSprite(CType([Get](form, "_D3DEngine"), VRD3DEngine).myDirect3DDevice, plain, plain.Width, plain.Height)
+        End Using
     End Sub
 
     ''' <summary>
