@@ -224,8 +224,8 @@ Partial Public Class VRinD3D
 
 
             ' Horizontal movement is applied only in a direction still marked movable. Zero
-            ' HorizontalForce always takes the vertical-only branch. Both flags are set back to
-            ' True right after the move.
+            ' HorizontalForce always takes the other branch, where only the block stood on moves
+            ' the rabbit sideways. Both flags are set back to True right after the move.
             If (MoveworthyL = True And HorizontalForce > 0) _
           Or (MoveWorthyR = True And HorizontalForce < 0) Then
                 If OnGround = 0 Then
@@ -278,8 +278,8 @@ Partial Public Class VRinD3D
                     Else
                     End If
                 End If
-                RabbitBETA.Location += New Point(0, VerticalForce)
-                RabbitBETA.DLocation += New Point(0, VerticalForce)
+                RabbitBETA.Location += New Point(BlockVelocityX, VerticalForce)
+                RabbitBETA.DLocation += New Point(BlockVelocityX, VerticalForce)
             End If
 
 

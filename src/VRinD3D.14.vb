@@ -315,7 +315,7 @@ Partial Public Class VRinD3D
 
 
             'Rabbit details
-            FN += vbCrLf & RabbitBETA.Left + 116
+            FN += vbCrLf & RabbitBETA.Left + 242
             FN += vbCrLf & RabbitBETA.Top + 410
 
             FN += vbCrLf & RabbitBETA.Points + 316318

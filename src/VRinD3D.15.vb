@@ -73,7 +73,7 @@ Partial Public Class VRinD3D
             ' writes 3 and then 825.
             myFile.WriteLine(828 - CurrentLevel)
             'left
-            myFile.WriteLine(RabbitBETA.Left + 116)
+            myFile.WriteLine(RabbitBETA.Left + 242)
             'top
             myFile.WriteLine(RabbitBETA.Top + 410)
             'points

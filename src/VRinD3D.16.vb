@@ -74,10 +74,4 @@ Partial Public Class VRinD3D
 
     Private Sub MenuSelect()
     End Sub
-
-    Private Sub CheckCollisions()
-    End Sub
-
-    Private Sub GoThroughDoor(ByVal Level As Integer, ByVal X As Integer, ByVal Y As Integer)
-    End Sub
 End Class

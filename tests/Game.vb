@@ -79,4 +79,37 @@ Friend Module Game
     Sub Press(ByVal form As VRinD3D, ByVal key As Keys)
         [Call](form, "Form1_KeyDown", form, New KeyEventArgs(key))
     End Sub
+
+    Sub Release(ByVal form As VRinD3D, ByVal key As Keys)
+        [Call](form, "Form1_KeyUp", form, New KeyEventArgs(key))
+    End Sub
+
+    ''' <summary>
+    ''' Starts the playable demo, swaps in the given level lines and runs the first frame, which
+    ''' leaves the title demo's playback.
+    ''' </summary>
+    Function Play(ByVal ParamArray lines() As String) As VRinD3D
+        Dim form As VRinD3D = Start()
+        Init(form, 1)
+        [Call](form, "LoadString", String.Join(vbLf, lines))
+        Frames(form, 1)
+        Return form
+    End Function
+
+    ''' <summary>
+    ''' Runs frames of the game loop's own step.
+    ''' </summary>
+    Sub Frames(ByVal form As VRinD3D, ByVal count As Integer)
+        For f As Integer = 1 To count
+            [Call](form, "DrawStuff")
+        Next
+    End Sub
+
+    Function Rabbit(ByVal form As VRinD3D) As Character
+        Return [Get](form, "RabbitBETA")
+    End Function
+
+    Function Block(ByVal form As VRinD3D, ByVal index As Integer) As Block
+        Return CType([Get](form, "Blocks"), Block()())(CInt([Get](form, "CurrentLevel")))(index)
+    End Function
 End Module
