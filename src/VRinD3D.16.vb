@@ -71,7 +71,4 @@ Partial Public Class VRinD3D
         CResY = My.Settings.CustomResY
     End Sub
 #End Region
-
-    Private Sub MenuSelect()
-    End Sub
 End Class

@@ -160,27 +160,11 @@ Partial Public Class VRinD3D
         ' Keyboard slots 0..9 are up, down, left, right, run, jump, item, item up, item down,
         ' interact.
         ControlKey = New Integer(16) {}
-        ControlKey(0) = My.Settings.UpKey
-        ControlKey(1) = My.Settings.DownKey
-        ControlKey(2) = My.Settings.LeftKey
-        ControlKey(3) = My.Settings.RightKey
-        ControlKey(4) = My.Settings.RunKey
-        ControlKey(5) = My.Settings.JumpKey
-        ControlKey(6) = My.Settings.ItemKey
-        ControlKey(7) = My.Settings.ItemUpKey
-        ControlKey(8) = My.Settings.ItemDownKey
-        ControlKey(9) = My.Settings.InteractKey
+        KeysFromSettings()
         ' Joystick slots 0..6 are run, jump, item, item up, item down, interact, pause. Directions
         ' come from the pov values.
         ControlJoy = New Integer(16) {}
-        ControlJoy(0) = My.Settings.RunJoy
-        ControlJoy(1) = My.Settings.JumpJoy
-        ControlJoy(2) = My.Settings.ItemJoy
-        ControlJoy(3) = My.Settings.ItemUpJoy
-        ControlJoy(4) = My.Settings.ItemDownJoy
-        ControlJoy(5) = My.Settings.InteractJoy
-        ControlJoy(6) = My.Settings.PauseJoy
-        useUp = My.Settings.UseUpJoy
+        JoyFromSettings()
         ActiveKey = 0
         ResString = ""
         ' New Boolean(129) gives 130 entries, 0..129.

@@ -85,6 +85,16 @@ Friend Module Game
     End Sub
 
     ''' <summary>
+    ''' Presses and lets go of each key in turn.
+    ''' </summary>
+    Sub Tap(ByVal form As VRinD3D, ByVal ParamArray keys() As Keys)
+        For Each key As Keys In keys
+            Press(form, key)
+            Release(form, key)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Starts the playable demo, swaps in the given level lines and runs the first frame, which
     ''' leaves the title demo's playback.
     ''' </summary>
