@@ -25,7 +25,7 @@ Partial Public Class VRinD3D
     '''   Gradient                  adds a gradient; its Name=Value lines set Gradient properties.
     '''   Cutscene                  adds a cutscene; its lines are Speaker=Message, the speaker -1
     '''                             for the rabbit or the index of a block of the level.
-    ''' Points are written x,y and lists a,b,c. The rabbit then stands at level 0's DefaultLoc.
+    ''' Points are written x,y and lists a,b,c. The rabbit then enters level 0 at its DefaultLoc.
     ''' </summary>
     Private Sub LoadString(ByVal Text As String)
         Dim Lines() As String = Text.Split(New String() {vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
@@ -76,9 +76,7 @@ Partial Public Class VRinD3D
         Next
         FinishBlock(Target)
         EndLevel(Level, LevelBlocks, LevelGradients, LevelCutscenes)
-        RabbitBETA.Location = DefaultLoc(0)
-        RabbitBETA.DLocation = DefaultLoc(0) - RabbitBETA.Offset
-        LoadLevelTextures(0)
+        GoThroughDoor(0, -1, -1)
     End Sub
 
     Private Sub LoadFile(ByVal Path As String)

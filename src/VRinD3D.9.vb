@@ -142,13 +142,7 @@ Partial Public Class VRinD3D
         Else
             My.Settings.KidsMode = 0
         End If
-        Rezo = CByte(My.Settings.Resolution)
-        Muzak = My.Settings.Music
-        ResX = My.Settings.ResX
-        ResY = My.Settings.ResY
-        Windowd = My.Settings.Windowed
-        Colorz = My.Settings.Psych
-        Frixtion = My.Settings.Friction
+        OptionsFromSettings()
         Diffz = My.Settings.Difficulty
         ' Runs after the display settings are copied from My.Settings above.
         ResetRes()

@@ -2,36 +2,31 @@
 ''' Doors, teleporters, loaded games and the title demo taking the rabbit to another level.
 ''' </summary>
 Public Class DoorTests
-    Private Shared Sub Interact(ByVal form As VRinD3D)
-        Game.Press(form, Keys.Up)
-        Game.Frames(form, 1)
-        Game.Release(form, Keys.Up)
-    End Sub
+    ''' <summary>
+    ''' The playable demo, with the rabbit just through the meadow's door to the pond.
+    ''' </summary>
+    Private Shared Function AtThePond() As VRinD3D
+        Dim form As VRinD3D = Game.Demo()
+        Game.Rabbit(form).Location = New Point(3110, 662)
+        Game.Frames(form, 2)
+        Game.Interact(form)
+        Return form
+    End Function
 
     <Fact>
     Public Sub DoorsLeadBothWays()
-        Dim form As VRinD3D = Game.Start()
-        Game.Init(form, 1)
-        Game.Frames(form, 1)
-        Game.Rabbit(form).Location = New Point(3110, 662)
-        Game.Frames(form, 2)
-        Interact(form)
+        Dim form As VRinD3D = AtThePond()
         Assert.Equal(1, Game.Get(form, "CurrentLevel"))
         Assert.Equal(New Point(100, 518), Game.Rabbit(form).Location)
         Game.Frames(form, 2)
-        Interact(form)
+        Game.Interact(form)
         Assert.Equal(0, Game.Get(form, "CurrentLevel"))
         Assert.Equal(New Point(3110, 662), Game.Rabbit(form).Location)
     End Sub
 
     <Fact>
     Public Sub GameSavedInTheSecondLevelLoadsIntoIt()
-        Dim form As VRinD3D = Game.Start()
-        Game.Init(form, 1)
-        Game.Frames(form, 1)
-        Game.Rabbit(form).Location = New Point(3110, 662)
-        Game.Frames(form, 2)
-        Interact(form)
+        Dim form As VRinD3D = AtThePond()
         Game.Rabbit(form).Location = New Point(300, 518)
         Game.Frames(form, 2)
         Assert.True(Game.Call(form, "SaveGameTo", CByte(1)))

@@ -95,14 +95,30 @@ Friend Module Game
     End Sub
 
     ''' <summary>
-    ''' Starts the playable demo, swaps in the given level lines and runs the first frame, which
-    ''' leaves the title demo's playback.
+    ''' Starts the playable demo and runs its first frame, which leaves the title demo's playback.
     ''' </summary>
-    Function Play(ByVal ParamArray lines() As String) As VRinD3D
+    Function Demo() As VRinD3D
         Dim form As VRinD3D = Start()
         Init(form, 1)
-        [Call](form, "LoadString", String.Join(vbLf, lines))
         Frames(form, 1)
+        Return form
+    End Function
+
+    ''' <summary>
+    ''' Holds the interact key (Up) for one frame.
+    ''' </summary>
+    Sub Interact(ByVal form As VRinD3D)
+        Press(form, Keys.Up)
+        Frames(form, 1)
+        Release(form, Keys.Up)
+    End Sub
+
+    ''' <summary>
+    ''' Starts the playable demo and swaps in the given level lines.
+    ''' </summary>
+    Function Play(ByVal ParamArray lines() As String) As VRinD3D
+        Dim form As VRinD3D = Demo()
+        [Call](form, "LoadString", String.Join(vbLf, lines))
         Return form
     End Function
 

@@ -22,6 +22,19 @@ Public Class LevelTests
     End Sub
 
     <Fact>
+    Public Sub ShippedBlueJayTalksThroughItsTwoMessages()
+        Dim form As VRinD3D = Game.Demo()
+        Game.Rabbit(form).Location = New Point(300, 662)
+        Game.Frames(form, 2)
+        Game.Interact(form)
+        Assert.Equal(0, Game.Get(form, "CurrentCutscene"))
+        Game.Tap(form, Keys.Space)
+        Assert.Equal(1, Game.Get(form, "CutPos"))
+        Game.Tap(form, Keys.Space)
+        Assert.Equal(-1, Game.Get(form, "CurrentCutscene"))
+    End Sub
+
+    <Fact>
     Public Sub ReaderTakesEachKindOfLine()
         Dim form As VRinD3D = Game.Start()
         Dim path As String = IO.Path.GetTempFileName()

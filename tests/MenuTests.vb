@@ -9,9 +9,7 @@ Public Class MenuTests
     End Property
 
     Private Shared Function Paused() As VRinD3D
-        Dim form As VRinD3D = Game.Start()
-        Game.Init(form, 1)
-        Game.Frames(form, 1)
+        Dim form As VRinD3D = Game.Demo()
         Game.Tap(form, Keys.Escape)
         Assert.Equal(0, Game.Get(form, "OnMenu"))
         Return form
@@ -65,9 +63,7 @@ Public Class MenuTests
         rabbit.Lives = 7
         Game.Frames(form, 2)
         Dim saved As Point = rabbit.Location
-        Game.Press(form, Keys.Up)
-        Game.Frames(form, 1)
-        Game.Release(form, Keys.Up)
+        Game.Interact(form)
         Assert.Equal(10, Game.Get(form, "OnMenu"))
         Game.Tap(form, Keys.Down, Keys.Enter, Keys.Enter)
         Assert.Equal(12, Game.Get(form, "OnMenu"))
@@ -77,9 +73,7 @@ Public Class MenuTests
         rabbit.Lives = 2
         Game.Frames(form, 2)
         form.Editor = 0
-        Game.Press(form, Keys.Up)
-        Game.Frames(form, 1)
-        Game.Release(form, Keys.Up)
+        Game.Interact(form)
         Game.Tap(form, Keys.Down, Keys.Enter, Keys.Enter)
         form.Editor = 1
         Assert.Equal(22, Game.Get(form, "OnMenu"))
