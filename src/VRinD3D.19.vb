@@ -15,6 +15,7 @@ Partial Public Class VRinD3D
         VerticalForce = 0
         AirTime = 0
         OnBlock = -1
+        Hanging = 0
         OnGround = 0
         Jumping = 1
         AdjustCamera()
