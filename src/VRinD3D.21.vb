@@ -73,7 +73,10 @@ Partial Public Class VRinD3D
                         My.Settings.UseUpJoy = useUp
                         My.Settings.Save()
                         GoMenu(73)
-                    Case 9 : JoyFromSettings() : GoMenu(2)
+                    Case 9
+                        JoyFromSettings()
+                        useUp = My.Settings.UseUpJoy
+                        GoMenu(2)
                 End Select
             Case 3 'Options
                 Select Case MenuSelection
@@ -244,7 +247,7 @@ Partial Public Class VRinD3D
 
     ''' <summary>
     ''' The joystick buttons as saved: 0 Run, 1 Jump, 2 Item, 3 Item Up, 4 Item Down, 5 Interact, 6
-    ''' Pause, and whether Up interacts.
+    ''' Pause.
     ''' </summary>
     Private Sub JoyFromSettings()
         ControlJoy(0) = My.Settings.RunJoy
@@ -254,7 +257,6 @@ Partial Public Class VRinD3D
         ControlJoy(4) = My.Settings.ItemDownJoy
         ControlJoy(5) = My.Settings.InteractJoy
         ControlJoy(6) = My.Settings.PauseJoy
-        useUp = My.Settings.UseUpJoy
     End Sub
 
     ''' <summary>

@@ -142,13 +142,7 @@ Partial Public Class VRinD3D
 
         ' ControlJoy indices: 0 Run, 1 Jump, 2 Item, 3 Item Up, 4 Item Down, 5 Interact, 6 Pause;
         ' this differs from the order the settings are written in.
-        ControlJoy(0) = My.Settings.RunJoy
-        ControlJoy(1) = My.Settings.JumpJoy
-        ControlJoy(2) = My.Settings.ItemJoy
-        ControlJoy(3) = My.Settings.ItemUpJoy
-        ControlJoy(4) = My.Settings.ItemDownJoy
-        ControlJoy(5) = My.Settings.InteractJoy
-        ControlJoy(6) = My.Settings.PauseJoy
+        JoyFromSettings()
 
     End Sub
 
@@ -169,16 +163,7 @@ Partial Public Class VRinD3D
 
         ' ControlKey indices: 0 Up, 1 Down, 2 Left, 3 Right, 4 Run, 5 Jump, 6 Item, 7 Item Up, 8
         ' Item Down, 9 Interact.
-        ControlKey(0) = My.Settings.UpKey
-        ControlKey(1) = My.Settings.DownKey
-        ControlKey(2) = My.Settings.LeftKey
-        ControlKey(3) = My.Settings.RightKey
-        ControlKey(4) = My.Settings.RunKey
-        ControlKey(5) = My.Settings.JumpKey
-        ControlKey(6) = My.Settings.ItemKey
-        ControlKey(7) = My.Settings.ItemUpKey
-        ControlKey(8) = My.Settings.ItemDownKey
-        ControlKey(9) = My.Settings.InteractKey
+        KeysFromSettings()
 
     End Sub
 

@@ -159,6 +159,7 @@ Partial Public Class VRinD3D
         ' come from the pov values.
         ControlJoy = New Integer(16) {}
         JoyFromSettings()
+        useUp = My.Settings.UseUpJoy
         ActiveKey = 0
         ResString = ""
         ' New Boolean(129) gives 130 entries, 0..129.
