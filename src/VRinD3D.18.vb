@@ -5,8 +5,8 @@ Partial Public Class VRinD3D
     ''' <summary>
     ''' Opens the frame and draws the current level as the camera (ViewWindow) sees it, back to
     ''' front: the parallax background, the background gradients, the blocks, the rabbit, the
-    ''' fluid, the foreground gradients and the status display. The caller may add overlays, and
-    ''' UpdateImage closes the frame.
+    ''' fluid, the foreground gradients, the status display and a running cutscene's message. The
+    ''' caller may add overlays, and UpdateImage closes the frame.
     ''' </summary>
     Private Sub Draw()
         Dim L As Integer = CurrentLevel
@@ -31,6 +31,7 @@ Partial Public Class VRinD3D
         End If
         DrawGradients(1)
         DrawStatus()
+        DrawCutscene()
     End Sub
 
     ''' <summary>

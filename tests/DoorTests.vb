@@ -25,6 +25,20 @@ Public Class DoorTests
     End Sub
 
     <Fact>
+    Public Sub PondSpringBouncesTheRabbitOutOfTheWater()
+        Dim form As VRinD3D = AtThePond()
+        Game.Rabbit(form).Location = New Point(1000, 662)
+        Game.Frames(form, 30)
+        Assert.True(Game.Rabbit(form).Oxygen < 100)
+        Game.Press(form, Keys.Right)
+        Game.Frames(form, 40)
+        Game.Tap(form, Keys.Space)
+        Game.Frames(form, 60)
+        Assert.InRange(Game.Rabbit(form).Left, 1300D, 2000D)
+        Assert.Equal(560D, Game.Rabbit(form).Bottom)
+    End Sub
+
+    <Fact>
     Public Sub GameSavedInTheSecondLevelLoadsIntoIt()
         Dim form As VRinD3D = AtThePond()
         Game.Rabbit(form).Location = New Point(300, 518)

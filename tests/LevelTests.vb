@@ -26,12 +26,45 @@ Public Class LevelTests
         Dim form As VRinD3D = Game.Demo()
         Game.Rabbit(form).Location = New Point(300, 662)
         Game.Frames(form, 2)
+        Dim ground As Integer = Game.Frame(form).GetPixel(500, 700).ToArgb()
         Game.Interact(form)
         Assert.Equal(0, Game.Get(form, "CurrentCutscene"))
+        Assert.NotEqual(ground, Game.Frame(form).GetPixel(500, 700).ToArgb())
         Game.Tap(form, Keys.Space)
         Assert.Equal(1, Game.Get(form, "CutPos"))
         Game.Tap(form, Keys.Space)
         Assert.Equal(-1, Game.Get(form, "CurrentCutscene"))
+    End Sub
+
+    <Fact>
+    Public Sub ShippedChimneyIsClimbedWithTheSpringAndAWallJump()
+        Dim form As VRinD3D = Game.Demo()
+        Game.Rabbit(form).Location = New Point(1150, 662)
+        Game.Press(form, Keys.Right)
+        Game.Frames(form, 40)
+        Game.Tap(form, Keys.Space)
+        Game.Frames(form, 29)
+        Game.Release(form, Keys.Right)
+        Game.Press(form, Keys.Left)
+        Game.Frames(form, 20)
+        Assert.Equal(1, Game.Get(form, "OnWall"))
+        Game.Release(form, Keys.Left)
+        Game.Press(form, Keys.Right)
+        Game.Tap(form, Keys.Space)
+        Game.Frames(form, 40)
+        Assert.InRange(Game.Rabbit(form).Left, 1352D, 1800D)
+        Assert.Equal(704D, Game.Rabbit(form).Bottom)
+    End Sub
+
+    <Fact>
+    Public Sub ShippedSlopeIsWalkedUpOntoTheStep()
+        Dim form As VRinD3D = Game.Demo()
+        Game.Rabbit(form).Location = New Point(1380, 662)
+        Game.Frames(form, 2)
+        Game.Press(form, Keys.Right)
+        Game.Frames(form, 25)
+        Assert.Equal(18, Game.Get(form, "OnBlock"))
+        Assert.Equal(672D, Game.Rabbit(form).Bottom)
     End Sub
 
     <Fact>
