@@ -74,7 +74,6 @@ Partial Public Class VRinD3D
 
     Public Sub DisplayMessage()
         Me.Draw()
-        DrawCutscene()
         Me.UpdateImage()
     End Sub
 
