@@ -25,8 +25,10 @@ Public Class DrawTests
     Public Sub BackgroundBlocksScrollByTheirFactor()
         Dim form As VRinD3D = Game.Start()
         Game.Call(form, "LoadString", String.Join(vbLf, {"Level", "DefaultLoc=100,100", "RightBound=2000", "Baseline=768", "LayerBoundary=0", "StartingBlock=1",
-            "Block Cloud 400 300 64 64", "ScrollFactor=0.5", "Block Stone 0 704 2000 64"}))
-        Game.Paint(form, CType(Game.Get(form, "Blocks"), Block()())(0)(0).TextureNum, Color.Red)
+            "Block Cloud 400 300 64 64", "ScrollFactor=0.5", "Block Stone 0 704 2000 64", "Block Brick 600 300 32 200"}))
+        Dim blocks() As Block = CType(Game.Get(form, "Blocks"), Block()())(0)
+        Game.Paint(form, blocks(0).TextureNum, Color.Red)
+        Game.Paint(form, blocks(2).TextureNum, Color.Blue)
         Game.Set(form, "ViewWindow", New Point(200, 0))
         Game.Set(form, "RabbitPos", New Point(900, 500))
         Game.Call(form, "Draw")
@@ -34,6 +36,8 @@ Public Class DrawTests
         Using shown As Bitmap = Game.Frame(form)
             Assert.Equal(Color.Red.ToArgb(), shown.GetPixel(332, 332).ToArgb())
             Assert.NotEqual(Color.Red.ToArgb(), shown.GetPixel(232, 332).ToArgb())
+            ' A brick keeps its picture's width, so only its height is scaled up to 200.
+            Assert.Equal(Color.Blue.ToArgb(), shown.GetPixel(416, 480).ToArgb())
         End Using
     End Sub
 
