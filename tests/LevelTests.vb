@@ -68,6 +68,15 @@ Public Class LevelTests
     End Sub
 
     <Fact>
+    Public Sub ShippedSkyReachesTheRightEdgeNearTheFinish()
+        Dim form As VRinD3D = Game.Demo()
+        Game.Paint(form, Game.Block(form, 0).TextureNum, Color.Blue)
+        Game.Rabbit(form).Location = New Point(4400, 662)
+        Game.Frames(form, 2)
+        Assert.Equal(Color.Blue.ToArgb(), Game.Frame(form).GetPixel(1020, 300).ToArgb())
+    End Sub
+
+    <Fact>
     Public Sub ReaderTakesEachKindOfLine()
         Dim form As VRinD3D = Game.Start()
         Dim path As String = IO.Path.GetTempFileName()
