@@ -1257,7 +1257,7 @@ Partial Public Class Block
                 ' they are.
                 If Looparound = 0 Then : _LinVelocityY = -Math.Abs(_LinVelocityY)
                 Else
-                    _DTop = _UBound + _DHeight : _Top = _DTop + _Offset.Y
+                    _DTop = _UBound : _Top = _DTop + _Offset.Y
                     If _RandomC Then
                         _DLeft = Int(Rnd() * (RBound - LBound)) + LBound : _Left = _DLeft + _Offset.X
                     End If
@@ -1325,9 +1325,9 @@ Partial Public Class Block
     Public Sub OffsetCalc()
         'Something got rid of the offset function but I have no idea where/when; the method fixes the offset
         'D coordinates will be represented by X and Y, returning the D coordinates
-        DLeft = X
-        ' Because X and Y read Left and Top, DLeft and DTop take the drawn position here.
-        DTop = Y
+        DLeft = X - _Offset.X
+        ' X and Y read Left and Top, the drawn position, so Offset comes off them here.
+        DTop = Y - _Offset.Y
         Left = DLeft + _Offset.X
         Top = DTop + _Offset.Y
     End Sub

@@ -30,15 +30,21 @@ Public Class EditorContent
 
     Public Function SaveLevel(ByVal theFile As String) As Boolean
         ' Any failure, such as a missing levels folder, returns False instead of throwing.
+        Dim writer As System.IO.StreamWriter = Nothing
         Try
 
-            Dim writer As New System.IO.StreamWriter(theFile)
+            writer = New System.IO.StreamWriter(theFile)
             ' WriteLine adds its own line ending after this Cr.
             writer.WriteLine(TextBox2.Text & ControlChars.Cr)
             writer.WriteLine(TextBox1.Text)
             writer.Close()
             Return True
         Catch ex As Exception
+            ' Closing lets go of the file, even where its last write fails again.
+            Try
+                If writer IsNot Nothing Then writer.Close()
+            Catch
+            End Try
             Return False
         End Try
     End Function

@@ -5,6 +5,7 @@ Public Class VRD3DEngine
     Private _Direct3DDevice As Device = Nothing
     Private _PresentationParameters As PresentParameters = Nothing
     Private _DeviceLost As Boolean = False
+    Private _SceneBegun As Boolean = False
     Private _Sprite As Sprite
     Private _TargetForm As Form = Nothing
     Private _D3DWidth As Integer = 1024
@@ -140,9 +141,10 @@ Public Class VRD3DEngine
             If AdapterInfo.DeviceCaps.SupportsPureDevice Then
                 flags = flags Or CreateFlags.PureDevice
             End If
-            ' Creation errors are swallowed, so the device field can stay Nothing.
             Me._Direct3DDevice = New Device(AdapterNumber, DeviceType.Hardware, myRenderTarget.Handle, flags, _PresentationParameters)
         Catch ex As Exception
+            ' A device that cannot be made leaves nothing to draw with, so the engine fails with it.
+            Throw
         End Try
         'Capture the device's resize event and handle it
         Try
@@ -165,7 +167,7 @@ Public Class VRD3DEngine
             Recover()
         End If
         ' Checked again because Recover may have cleared the lost flag. If it is still lost,
-        ' BeginScene is skipped, and EndRender's own check then skips EndScene.
+        ' BeginScene is skipped, and EndRender skips EndScene for a scene that never began.
         If DeviceAvailable() = False Then 'Didn't recover so return
             Exit Sub
         End If
@@ -173,10 +175,12 @@ Public Class VRD3DEngine
             'Clear the scene
             myDirect3DDevice.Clear(ClearFlags.Target, DeviceColor, 1.0, 0)
             myDirect3DDevice.BeginScene() 'Must finish with EndScene()
+            _SceneBegun = True
         End If
     End Sub
     Public Sub EndRender()
-        If DeviceAvailable() Then
+        If DeviceAvailable() And _SceneBegun Then
+            _SceneBegun = False
             myDirect3DDevice.EndScene()
             Present()
         End If
@@ -238,7 +242,7 @@ Public Class VRD3DEngine
 #Region "Lost Device Recovery"
     Private Function DeviceAvailable() As Boolean
         DeviceAvailable = False
-        If myDirect3DDevice.Disposed Then
+        If myDirect3DDevice Is Nothing OrElse myDirect3DDevice.Disposed Then
             DeviceAvailable = False
             Exit Function
         End If

@@ -84,6 +84,27 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub LoopingBlockWrapsToItsUpperBoundAndOffsetCalcKeepsItsPlace()
+        Dim drop As New Block("Stone", New Point(100, 270), 32, 32)
+        drop.UBound = 100
+        drop.DBound = 300
+        drop.Looparound = 1
+        drop.LinVelocityY = 4
+        drop.Move()
+        Assert.Equal(104D, drop.DTop)
+        drop.Offset = New Point(2, 3)
+        drop.Location = New Point(100, 200)
+        drop.OffsetCalc()
+        drop.OffsetCalc()
+        Assert.Equal(New Decimal() {100, 200, 102, 203}, New Decimal() {drop.DLeft, drop.DTop, drop.Left, drop.Top})
+    End Sub
+
+    <Fact>
+    Public Sub EngineThatCannotMakeItsDeviceFails()
+        Assert.Throws(Of NullReferenceException)(Function() New VRD3DEngine(Nothing, True))
+    End Sub
+
+    <Fact>
     Public Sub EditorSavesTheNameLineThenTheLevelText()
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         Dim editor As New EditorContent()
