@@ -300,7 +300,7 @@ Partial Public Class VRinD3D
 
     ''' <summary>
     ''' Each progress material hides once Percentage reaches its threshold: 20pb at 20, 40pb at 40,
-    ''' 60pb at 50, 80pb at 80 and 100pb at 100. Blocks on every level are checked, not only the
+    ''' 60pb at 60, 80pb at 80 and 100pb at 100. Blocks on every level are checked, not only the
     ''' current one.
     ''' </summary>
     Private Sub ProgressBlock(ByVal Percentage As Integer)
@@ -308,7 +308,7 @@ Partial Public Class VRinD3D
             For k As Integer = StartingBlock(j) To MaxBlock(j) - 1
                 If Blocks(j)(k).Material = "20pb" And Percentage >= 20 Then VisFalse(j, k)
                 If Blocks(j)(k).Material = "40pb" And Percentage >= 40 Then VisFalse(j, k)
-                If Blocks(j)(k).Material = "60pb" And Percentage >= 50 Then VisFalse(j, k)
+                If Blocks(j)(k).Material = "60pb" And Percentage >= 60 Then VisFalse(j, k)
                 If Blocks(j)(k).Material = "80pb" And Percentage >= 80 Then VisFalse(j, k)
                 If Blocks(j)(k).Material = "100pb" And Percentage >= 100 Then VisFalse(j, k)
             Next

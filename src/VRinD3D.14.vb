@@ -200,6 +200,7 @@ Partial Public Class VRinD3D
             Return True
         Catch ex As Exception
             'Stuff that happens if the code fails
+            If StreemReader IsNot Nothing Then StreemReader.Close()
             Return False
         End Try
     End Function

@@ -8,8 +8,9 @@ Partial Public Class VRinD3D
     ''' rollback.
     ''' </summary>
     Public Function SaveGame(ByVal FN As String) As Boolean
+        Dim myFile As IO.StreamWriter = Nothing
         Try
-            Dim myFile As New IO.StreamWriter(FN)
+            myFile = New IO.StreamWriter(FN)
             myFile.WriteLine("VR Save File")
             myFile.WriteLine("1.00")
             myFile.WriteLine("323-623")
@@ -155,6 +156,11 @@ Partial Public Class VRinD3D
             myFile.Close()
             Return True
         Catch ex As Exception
+            ' Closing lets go of the file, even where its last write fails again.
+            Try
+                If myFile IsNot Nothing Then myFile.Close()
+            Catch
+            End Try
             Return False
         End Try
     End Function

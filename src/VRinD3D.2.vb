@@ -240,12 +240,14 @@ Partial Public Class VRinD3D
                     If NeedsKey = 1 Then NeedsKey = 0
                 End If
 
-                ' No Held latch here, so GoBackCutscene runs on every call while the stick stays
-                ' past -750.
-                If state.X < -750 Then
+                ' LeftHeldJS latches so one push past -750 goes back one message. It is released
+                ' once the stick is back inside the 250 dead zone.
+                If state.X < -750 And Not LeftHeldJS Then
+                    LeftHeldJS = True
                     GoBackCutscene()
                     If NeedsKey = 1 Then NeedsKey = 0
                 End If
+                If state.X > -250 Then LeftHeldJS = False
             End If
         Catch ex As Exception
 

@@ -461,13 +461,13 @@ Partial Public Class VRinD3D
 
     Private Sub NumOK(ByVal Keyc As Integer)
         Try
-            ' Only the top-row 0 key (48) is refused as the first digit, so typed numbers never
-            ' start with that zero.
+            ' Neither 0 key (48 on the top row, 96 on the numpad) is taken as the first digit, so
+            ' typed numbers never start with a zero.
             If ResString.Length = 0 Then
                 If Keyc > 48 And Keyc <= 57 Then ResString = ResString & Chr(Keyc)
                 ' Numpad codes 96 to 105 minus 48 give the character codes of "0" to "9", e.g. 101
                 ' (Numpad 5) becomes 53, which is "5".
-                If Keyc >= 96 And Keyc <= 105 Then ResString = ResString & Chr(Keyc - 48)
+                If Keyc > 96 And Keyc <= 105 Then ResString = ResString & Chr(Keyc - 48)
             ElseIf ResString.Length > 0 Then
                 If Keyc >= 48 And Keyc <= 57 Then ResString = ResString & Chr(Keyc)
                 If Keyc >= 96 And Keyc <= 105 Then ResString = ResString & Chr(Keyc - 48)

@@ -366,12 +366,10 @@ Partial Public Class VRinD3D
                         QSSNum = 0
                     End If
 
-                    If Debugger.IsAttached Then
-                        ' The ElseIf calls Scrshot a second time only when the first save returned
-                        ' True.
-                        If Scrshot(Application.StartupPath & "\..\..\vr" & String.Format("{0:d6}", QSSNum) & ".png") = False Then
-                        ElseIf Scrshot(Application.StartupPath & "\vr" & String.Format("{0:d6}", QSSNum) & ".png") = False Then
-                        End If
+                    ' Without a debugger the shot is saved beside the program. Under one it goes two
+                    ' folders up, and beside the program as well only when that save returned True.
+                    If Debugger.IsAttached AndAlso Scrshot(Application.StartupPath & "\..\..\vr" & String.Format("{0:d6}", QSSNum) & ".png") = False Then
+                    ElseIf Scrshot(Application.StartupPath & "\vr" & String.Format("{0:d6}", QSSNum) & ".png") = False Then
                     End If
 
                     My.Settings.SSNum = QSSNum
@@ -421,10 +419,12 @@ Partial Public Class VRinD3D
 
     Private Sub GoBackCutscene()
 
-        ' At the first message going back does nothing.
+        ' At the first message going back does nothing. 99999 selects TempCutscene, as in
+        ' AdvanceCutscene.
         If CutPos > 0 Then
-            Cutscenes(CurrentLevel)(CurrentCutscene).PrevMessage()
-            CutPos = Cutscenes(CurrentLevel)(CurrentCutscene).CurrentIndex
+            Dim Scene As Cutscene = If(CurrentCutscene = 99999, TempCutscene, Cutscenes(CurrentLevel)(CurrentCutscene))
+            Scene.PrevMessage()
+            CutPos = Scene.CurrentIndex
             DisplayMessage()
         Else
 

@@ -180,7 +180,7 @@ Partial Public Class VRinD3D
             ' PropulsionForce is reset on every call, even when no movement key is held.
             PropulsionForce = 0
 
-            ' UpHeld latches after one interaction and stays set until Form1_KeyUp sees UpKey
+            ' UpHeld latches after one interaction and stays set until Form1_KeyUp sees InteractKey
             ' released, so holding the key does not repeat the interaction.
             If Pressed.Contains(My.Settings.InteractKey) And UpHeld = False Then ' Up Key
                 CheckforInteraction()
@@ -257,10 +257,10 @@ Partial Public Class VRinD3D
                 ' value.
                 Running = -1
             ElseIf FluidType(CurrentLevel) = 2 And RabbitBETA.Top > FluidLine(CurrentLevel) Then
-                MoveRabbit(CDec(-0.175 * RunSpeed * (Factor / 1000)))
+                MoveRabbit(CDec(-0.21 * RunSpeed * (Factor / 1000)))
                 Running = -1
             ElseIf FluidType(CurrentLevel) = 3 And RabbitBETA.Top > FluidLine(CurrentLevel) Then
-                MoveRabbit(CDec(-0.475 * RunSpeed * (Factor / 1000)))
+                MoveRabbit(CDec(-0.57 * RunSpeed * (Factor / 1000)))
                 Running = -1
             Else
                 MoveRabbit(CDec(-0.6 * RunSpeed * (Factor / 1000)))
@@ -425,7 +425,7 @@ Partial Public Class VRinD3D
         If e.KeyCode = My.Settings.JumpKey Then
             JumpOffRabbit()
         End If
-        If e.KeyCode = My.Settings.UpKey Then
+        If e.KeyCode = My.Settings.InteractKey Then
             UpHeld = False
         End If
         Pressed.Remove(e.KeyCode)

@@ -164,7 +164,7 @@ Partial Public Class VRinD3D
                     StrB = StrTmp.Substring(msgpos, char1)
                     linelen = StrB.LastIndexOf(" ")
                     If linelen = -1 Then linelen = char1
-                    msgpos += (linelen + 1)
+                    msgpos += linelen + If(linelen = char1, 0, 1)
                     StrList += StrB.Substring(0, linelen) & "|"
                     cnt += 1
                     cnt2 += 1
@@ -274,7 +274,7 @@ Partial Public Class VRinD3D
                     StrB = Cutscenes(CurrentLevel)(CurrentCutscene).Message(CutPos).Substring(msgpos, char1)
                     linelen = StrB.LastIndexOf(" ")
                     If linelen = -1 Then linelen = char1
-                    msgpos += (linelen + 1)
+                    msgpos += linelen + If(linelen = char1, 0, 1)
                     StrList += StrB.Substring(0, linelen) & vbCrLf
                     cnt2 += 1
                 End While
@@ -308,7 +308,7 @@ Partial Public Class VRinD3D
                     StrB = TempCutscene.Message(CutPos).Substring(msgpos, char1)
                     linelen = StrB.LastIndexOf(" ")
                     If linelen = -1 Then linelen = char1
-                    msgpos += (linelen + 1)
+                    msgpos += linelen + If(linelen = char1, 0, 1)
                     StrList += StrB.Substring(0, linelen) & "|"
                     cnt += 1
                     cnt2 += 1

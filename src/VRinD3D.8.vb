@@ -160,7 +160,7 @@ Partial Public Class VRinD3D
         PauseTimer.Enabled = True
     End Sub
     Public Sub SaveMe()
-        If My.Settings.Music > 1 Then
+        If My.Settings.Music > 1 And LvlPrecip(CurrentLevel) <> -999 Then
             bkgmusic.Pause()
             bkgmusicpos = bkgmusic.CurrentPosition
         End If
@@ -171,7 +171,7 @@ Partial Public Class VRinD3D
         PauseTimer.Enabled = True
     End Sub
     Public Sub LoadMe()
-        If My.Settings.Music > 1 Then
+        If My.Settings.Music > 1 And LvlPrecip(CurrentLevel) <> -999 Then
             bkgmusic.Pause()
             bkgmusicpos = bkgmusic.CurrentPosition
         End If
@@ -182,7 +182,7 @@ Partial Public Class VRinD3D
         PauseTimer.Enabled = True
     End Sub
     Public Sub GameOver()
-        If My.Settings.Music > 1 Then
+        If My.Settings.Music > 1 And LvlPrecip(CurrentLevel) <> -999 Then
             bkgmusic.Pause()
             bkgmusicpos = bkgmusic.CurrentPosition
         End If
@@ -193,7 +193,7 @@ Partial Public Class VRinD3D
         PauseTimer.Enabled = True
     End Sub
     Public Sub JuiceMe()
-        If My.Settings.Music > 1 Then
+        If My.Settings.Music > 1 And LvlPrecip(CurrentLevel) <> -999 Then
             bkgmusic.Pause()
             bkgmusicpos = bkgmusic.CurrentPosition
         End If
@@ -204,7 +204,7 @@ Partial Public Class VRinD3D
         PauseTimer.Enabled = True
     End Sub
     Public Sub TimeTrialEnd()
-        If My.Settings.Music > 1 Then
+        If My.Settings.Music > 1 And LvlPrecip(CurrentLevel) <> -999 Then
             bkgmusic.Pause()
             bkgmusicpos = bkgmusic.CurrentPosition
         End If
@@ -215,7 +215,7 @@ Partial Public Class VRinD3D
         PauseTimer.Enabled = True
     End Sub
     Public Sub GameModeEnd()
-        If My.Settings.Music > 1 Then
+        If My.Settings.Music > 1 And LvlPrecip(CurrentLevel) <> -999 Then
             bkgmusic.Pause()
             bkgmusicpos = bkgmusic.CurrentPosition
         End If
@@ -226,7 +226,7 @@ Partial Public Class VRinD3D
         PauseTimer.Enabled = True
     End Sub
     Public Sub GameOHPEnd()
-        If My.Settings.Music > 1 Then
+        If My.Settings.Music > 1 And LvlPrecip(CurrentLevel) <> -999 Then
             bkgmusic.Pause()
             bkgmusicpos = bkgmusic.CurrentPosition
         End If
@@ -333,7 +333,7 @@ Partial Public Class VRinD3D
             If LastSpace = -1 Then
                 LastSpace = LeftSpace
             End If
-            CurrentCut = CurrentCut + (LastSpace + 1)
+            CurrentCut = CurrentCut + LastSpace + If(LastSpace = LeftSpace, 0, 1)
             ' "|" marks a line break for the drawing loop below, so a "|" inside the message text
             ' also starts a new line.
             MsgToSend2 = MsgToSend2 & CutMsg.Substring(0, LastSpace) & "|"

@@ -289,7 +289,7 @@ Partial Public Class VRinD3D
         ResumeCoords = New Point(MaxLevel) {}
         Try
             For a As Integer = 0 To MaxLevel
-                If DefaultLoc.Length >= a Then
+                If DefaultLoc.Length > a Then
                     ResumeCoords(a) = DefaultLoc(a)
                 End If
             Next

@@ -209,7 +209,7 @@ Partial Public Class VRinD3D
     Dim TimerMilli As Integer
     Dim TimerSec, TimerMin As Byte
     Dim TimerHrs As Integer
-    Dim SpaceHeld, UpHeld, UpHeldJS, TimerVis As Boolean
+    Dim SpaceHeld, UpHeld, UpHeldJS, LeftHeldJS, TimerVis As Boolean
     Dim ShakeAmount, MenuSelection, OnMenu As Integer
     Dim DieCounter As Integer
     Dim DieLOL As Boolean

@@ -134,8 +134,11 @@ Namespace Microsoft.DirectX.Direct3D
     End Class
 
     Public NotInheritable Class SurfaceLoader
+        ''' <summary>
+        ''' A Windows path is read with this system's separator.
+        ''' </summary>
         Public Shared Sub Save(ByVal destFile As String, ByVal destFormat As ImageFileFormat, ByVal source As Surface)
-            source.Image.Save(destFile, Imaging.ImageFormat.Png)
+            source.Image.Save(destFile.Replace("\"c, IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Png)
         End Sub
     End Class
 

@@ -109,6 +109,21 @@ Public Class CollisionTests
     End Sub
 
     <Fact>
+    Public Sub WalkingInAcidPushesAsHardLeftAsRight()
+        Dim form As VRinD3D = Game.Play("Level", "DefaultLoc=1000,662", "RightBound=2000", "Baseline=768", "Deathline=900", "FluidType=3", "FluidLine=0", "Block Stone 0 704 2000 64")
+        Game.Frames(form, 2)
+        Game.Press(form, Keys.Left)
+        Game.Frames(form, 1)
+        Dim leftward As Decimal = Game.Get(form, "HorizontalForce")
+        Game.Release(form, Keys.Left)
+        Game.Set(form, "HorizontalForce", 0)
+        Game.Press(form, Keys.Right)
+        Game.Frames(form, 1)
+        Assert.True(leftward < 0)
+        Assert.Equal(-leftward, CDec(Game.Get(form, "HorizontalForce")))
+    End Sub
+
+    <Fact>
     Public Sub WinningBlockOpensTheEndMenuOnce()
         Dim form As VRinD3D = Play("Block Finish 300 640")
         Game.Rabbit(form).Location = New Point(290, 662)

@@ -22,6 +22,15 @@ Public Class DrawTests
     End Sub
 
     <Fact>
+    Public Sub F9SavesTheFrameBesideTheProgram()
+        Dim form As VRinD3D = Game.Demo()
+        Game.Press(form, Keys.F9)
+        Dim shot As String = IO.Path.Combine(Application.StartupPath, "vr" & String.Format("{0:d6}", Global.ViciousRabbitDemo.My.MySettings.Default.SSNum) & ".png")
+        Assert.True(IO.File.Exists(shot))
+        IO.File.Delete(shot)
+    End Sub
+
+    <Fact>
     Public Sub BackgroundBlocksScrollByTheirFactor()
         Dim form As VRinD3D = Game.Start()
         Game.Call(form, "LoadString", String.Join(vbLf, {"Level", "DefaultLoc=100,100", "RightBound=2000", "Baseline=768", "LayerBoundary=0", "StartingBlock=1",

@@ -34,6 +34,15 @@ Public Class LevelTests
         Assert.Equal(1, Game.Get(form, "CutPos"))
         Game.Tap(form, Keys.Space)
         Assert.Equal(-1, Game.Get(form, "CurrentCutscene"))
+        ' An interact key of its own talks again once it has been let go.
+        Global.ViciousRabbitDemo.My.MySettings.Default.InteractKey = Keys.E
+        For talk As Integer = 1 To 2
+            Game.Press(form, Keys.E)
+            Game.Frames(form, 1)
+            Game.Release(form, Keys.E)
+            Assert.Equal(0, Game.Get(form, "CurrentCutscene"))
+            Game.Tap(form, Keys.Space, Keys.Space)
+        Next
     End Sub
 
     <Fact>
