@@ -439,7 +439,7 @@ Partial Public Class Block
     End Sub
 
 
-#Region "Preearly-castings"
+#Region "Fields"
     Private _ImageRef, _ImageOnRef As String
     Private _Looping As Byte
     Private _HasSlope As Boolean

@@ -143,7 +143,7 @@ Public Class Gradient
     End Sub
 
 
-#Region "P#P"
+#Region "Properties"
 
 
     ''' <summary>

@@ -19,10 +19,6 @@ Imports System.Windows.Forms
 Partial Public Class VRinD3D
     Inherits System.Windows.Forms.Form
 
-#Region "Declare Variables"
-
-#End Region
-
 #Region "SpinEffect Events"
 
     'For when player dies, gives a nice little spin and fade to black

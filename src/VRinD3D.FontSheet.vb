@@ -1,9 +1,6 @@
 Partial Public Class VRinD3D
     Inherits System.Windows.Forms.Form
 
-#Region " Declarations "
-#End Region
-
 #Region " Game Logic "
     ''' <summary>
     ''' Points Sprites(14) at the font-sheet tile for chrTry and always returns 14. Only exact

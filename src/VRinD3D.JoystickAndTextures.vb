@@ -6,20 +6,6 @@ Imports Microsoft.DirectX.AudioVideoPlayback
 Partial Public Class VRinD3D
     Inherits System.Windows.Forms.Form
 
-    'Renderer
-
-    'General Variables
-
-    'Joystick Variables
-
-    'Texture Loading
-
-    'Game Variables
-
-    'Keyboard Variables
-
-    'Blocks
-
     Private Sub JoyStickProcess()
         Try
             ' Dead zone for stick movement, while MaxThreshold is the deflection needed for menu
@@ -247,7 +233,7 @@ Partial Public Class VRinD3D
                     GoBackCutscene()
                     If NeedsKey = 1 Then NeedsKey = 0
                 End If
-                If state.X > -250 Then LeftHeldJS = False
+                If state.X > -MinThreshold Then LeftHeldJS = False
             End If
         Catch ex As Exception
 

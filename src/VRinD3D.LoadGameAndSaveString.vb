@@ -8,9 +8,6 @@ Imports System.IO
 Partial Public Class VRinD3D
     Inherits System.Windows.Forms.Form
 
-    'IO
-    'Declarations
-
     Public Function LoadGame(ByVal FN As String) As Boolean
         If Editor = 0 Then 'Game
             ' The level data is reloaded for the current Editor mode before the save is read, so

@@ -7,12 +7,6 @@ Imports Microsoft.DirectX.AudioVideoPlayback
 Partial Public Class VRinD3D
     Inherits System.Windows.Forms.Form
 
-#Region "Variables"
-
-    'However, instead of having hrs as byte, I'll just hope
-
-#End Region
-
 #Region "Advice"
     Function GetSaying() As String
         ' Int(Rnd() × 40) yields 0..39, so a new quote needs both a new Case and a larger
@@ -661,7 +655,7 @@ Partial Public Class VRinD3D
         ' The leftover ticks (0..59) are scaled to hundredths, so the highest tick, 59, shows as
         ' 98.
         TimerMilli = (Math.Floor(timertemp / 1))
-        TimerMilli = CInt(TimerMilli * 1.6666666666666667)
+        TimerMilli = CInt(TimerMilli * (100 / 60))
         Dim tempstring As String = TimerHrs.ToString & ":" & String.Format("{0:d2}", TimerMin) & ":" & String.Format("{0:d2}", TimerSec) & "." & String.Format("{0:d2}", TimerMilli)
 
         ' A negative TimerVal is still run through the fields above, but the text is replaced with
@@ -687,7 +681,7 @@ Partial Public Class VRinD3D
         TimerSec = Math.Floor(timertemp / 60)
         timertemp -= TimerSec * 60
         TimerMilli = (Math.Floor(timertemp / 1))
-        TimerMilli = CInt(TimerMilli * 1.6666666666666667)
+        TimerMilli = CInt(TimerMilli * (100 / 60))
         Dim tempstring As String = TimerHrs.ToString & ":" & String.Format("{0:d2}", TimerMin) & ":" & String.Format("{0:d2}", TimerSec) & "." & String.Format("{0:d2}", TimerMilli)
 
         Return tempstring

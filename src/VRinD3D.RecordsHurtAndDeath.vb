@@ -3,7 +3,6 @@ Imports System.Random
 Imports System.Drawing
 Imports Microsoft.DirectX
 Imports Microsoft.DirectX.Direct3D
-Imports Microsoft.DirectX.Direct3DX
 Imports Microsoft.DirectX.AudioVideoPlayback
 Imports Microsoft.DirectX.DirectInput
 Partial Public Class VRinD3D
