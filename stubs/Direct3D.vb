@@ -284,8 +284,10 @@ Namespace Microsoft.DirectX.Direct3D
         ''' Copies the source rectangle of the texture scaled to destinationSize, with its corner at
         ''' position. It draws through three corners (upper-left, upper-right, lower-left): Mono's
         ''' GDI+ copies the source unscaled into a destination rectangle that keeps one of its sides.
+        ''' A destination with a side of 0 draws nothing: Mono's GDI+ aborts on such three corners.
         ''' </summary>
         Public Sub Draw2D(ByVal srcTexture As Texture, ByVal srcRectangle As Rectangle, ByVal destinationSize As SizeF, ByVal rotationCenter As PointF, ByVal rotationAngle As Single, ByVal position As PointF, ByVal color As Color)
+            If destinationSize.Width = 0 OrElse destinationSize.Height = 0 Then Return
             Dim Corners() As PointF = {position, New PointF(position.X + destinationSize.Width, position.Y), New PointF(position.X, position.Y + destinationSize.Height)}
             _Device.Graphics.DrawImage(srcTexture.Image, Corners, srcRectangle, GraphicsUnit.Pixel)
         End Sub

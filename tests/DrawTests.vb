@@ -60,7 +60,8 @@ Public Class DrawTests
         Dim rabbit As Character = Game.Get(form, "RabbitBETA")
         For Each state In {New With {.Oxygen = 100D, .Heat = 0D, .Bar = Color.Empty, .Temp = Color.Empty},
                            New With {.Oxygen = 50D, .Heat = 50D, .Bar = Color.Red, .Temp = Color.Lime},
-                           New With {.Oxygen = 100D, .Heat = -50D, .Bar = Color.Empty, .Temp = Color.Blue}}
+                           New With {.Oxygen = 100D, .Heat = -50D, .Bar = Color.Empty, .Temp = Color.Blue},
+                           New With {.Oxygen = 0D, .Heat = 0D, .Bar = Color.Red, .Temp = Color.Empty}}
             rabbit.Oxygen = state.Oxygen
             rabbit.Temperature = state.Heat
             Game.Call(form, "Draw")
